@@ -1,0 +1,344 @@
+''' <summary>
+''' Drill form: shows an amount in one weight unit, checks the typed answer in another, and times a
+''' round of ten correct answers.
+''' </summary>
+Public Class gewicht
+    Dim r As Integer
+    Dim zufallszahl As Double  'Zufallszahl
+    Dim zahl As Single   'Zahleneingabe
+    Dim einheit1 As Single    'Einheit 1 Zufallszahl
+    Dim einheit2 As Single     'Einheit 2 Antwort
+    Dim p As Double     'Tausender
+    Dim u As Double     'Hundertstel
+    Dim dezi As Integer  'Dezimalzahl
+    Dim ergebnis As Decimal  'Ergebnis (Dezimalzahl mit Komma)
+    Dim differenz As Single
+    Dim start As DateTime
+    Dim schluss As DateTime
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        TextBox3.Text = ""
+        Randomize()
+        zufallszahl = Int(Rnd() * 100) 'Zufallszahl erzeugen
+
+        ' Level 3 gives multiples of 1.11 and level 2 multiples of 1.1, so decimals appear. Level
+        ' 1 and an unset r (0) keep whole numbers from 0 to 99.
+        If r = 3 Then
+            zufallszahl = Int(Rnd() * 100) * 1.11
+
+        End If
+
+        If r = 2 Then
+            zufallszahl = Int(Rnd() * 100) * 1.1
+        End If
+
+        ' A zero amount is replaced by a whole number from 1 to 100, even on levels 2 and 3.
+        If zufallszahl = 0 Then
+
+            zufallszahl = Int(Rnd() * 100) + 1
+        End If
+
+
+        Randomize()
+        ' Unit codes are 1 = t, 2 = kg, 3 = g and 4 = mg, so each step between codes is a factor
+        ' of 1000.
+        einheit1 = Int(Rnd() * 4) + 1
+        einheit2 = Int(Rnd() * 4) + 1
+
+        ' Equal units are swapped so that source and target always differ. For example, mg to mg
+        ' becomes mg to g.
+        If einheit1 = 1 And einheit2 = 1 Then einheit2 = 3
+        If einheit1 = 2 And einheit2 = 2 Then einheit2 = 3
+        If einheit1 = 3 And einheit2 = 3 Then einheit2 = 1
+        If einheit1 = 4 And einheit2 = 4 Then einheit2 = 3
+
+        If einheit1 = 1 Then
+            TextBox2.Text() = "t"
+        End If
+
+        If einheit1 = 2 Then
+            TextBox2.Text() = "kg"
+        End If
+
+        If einheit1 = 3 Then
+            TextBox2.Text() = "g"
+        End If
+        If einheit1 = 4 Then
+            TextBox2.Text() = "mg"
+        End If
+
+        If einheit2 = 1 Then
+            TextBox4.Text() = "t"
+        End If
+
+        If einheit2 = 2 Then
+            TextBox4.Text() = "kg"
+        End If
+
+        If einheit2 = 3 Then
+            TextBox4.Text() = "g"
+        End If
+        If einheit2 = 4 Then
+            TextBox4.Text() = "mg"
+        End If
+
+        TextBox1.Text() = zufallszahl
+
+
+        ' The code difference is the number of factor-1000 steps. For example, 250 g to kg is 3 -
+        ' 2 = 1 step, giving 0.25.
+        If einheit1 - einheit2 = 1 Then
+            ergebnis = zufallszahl / 1000
+        End If
+
+        If einheit1 - einheit2 = 2 Then
+            ergebnis = zufallszahl / 1000000
+        End If
+        If einheit1 - einheit2 = 3 Then
+            ergebnis = zufallszahl / 1000000000
+        End If
+
+
+        If einheit2 - einheit1 = 1 Then
+
+            ergebnis = zufallszahl * 1000
+        End If
+
+        ' For example, 5 kg to mg is 4 - 2 = 2 steps, giving 5000000.
+        If einheit2 - einheit1 = 2 Then
+
+            ergebnis = zufallszahl * 1000000
+        End If
+        If einheit2 - einheit1 = 3 Then
+
+            ergebnis = zufallszahl * 1000000000
+        End If
+
+        TextBox10.Text = ergebnis
+
+        TextBox3.Focus()
+        ' Enter now triggers the check.
+        AcceptButton = Button3
+
+    End Sub
+
+    Dim c, d As Object
+
+    ''' <summary>
+    ''' Clicking the target unit box also runs a check.
+    ''' </summary>
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, TextBox4.Click
+
+        ' Counters reset only on the first check after Start, because Start sets this text and
+        ' every check overwrites it.
+        If TextBox5.Text = "Start" Then
+            d = 0
+        End If
+
+        If TextBox5.Text = "Start" Then
+            c = 0
+        End If
+
+        If TextBox5.Text = "Fertig" Then
+            d = 0 And c = 0
+        End If
+
+        ' A correct answer must match the text of ergebnis exactly, including its decimal
+        ' separator.
+        If TextBox3.Text = TextBox10.Text Then
+            TextBox5.Text() = "Prima"
+
+        Else
+            TextBox5.Text() = "ÜBEN!!! " & ergebnis
+
+        End If
+
+        If TextBox5.Text() = "Prima" Then
+            d = d + 1
+        End If
+
+        If TextBox5.Text() = "Prima" Then
+            TextBox5.BackColor = Color.Aqua
+        End If
+
+        If TextBox5.Text() = "Prima" Then
+            TextBox6.Text() = d & "  richtige Aufgabe"
+        End If
+
+        If d > 1 Then
+            TextBox6.Text() = d & " richtige Antworten"
+        End If
+
+        If TextBox5.Text() = "ÜBEN!!! " & ergebnis Then
+            TextBox5.BackColor = Color.Red
+        End If
+
+        If TextBox5.Text() = "ÜBEN!!! " & ergebnis Then
+            c = c + 1
+
+
+        End If
+
+        If TextBox5.Text() = "ÜBEN!!! " & ergebnis Then
+
+            TextBox9.Text() = c & " falsche Antwort"
+        End If
+
+        If c > 1 Then
+            TextBox9.Text() = c & " falsche Antworten"
+        End If
+
+        ' Ten correct answers end the round and stop the clock.
+        If d = 10 Then
+            TextBox5.Text() = "Fertig"
+        End If
+
+        If TextBox5.Text() = "Fertig" Then
+            TextBox5.BackColor = Color.Gold
+
+        End If
+
+        If TextBox5.Text() = "Fertig" Then
+            schluss = TimeOfDay()
+
+        End If
+
+        If TextBox5.Text() = "Fertig" Then
+            ' The start time is read back from the hidden box, and the result is given in whole
+            ' seconds.
+            differenz = DateDiff("s", TextBox8.Text, schluss)
+            TextBox7.Text = differenz
+        End If
+
+        ' After a check, Enter moves on to the next task.
+        AcceptButton = Button2
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        start = TimeOfDay()
+        TextBox7.Text = ""
+        TextBox6.Text = ""
+        TextBox9.Text = ""
+        TextBox5.Text() = "Start"
+        TextBox8.Text = start
+
+        Randomize()
+        zufallszahl = Int(Rnd() * 100) 'Zufallszahl erzeugen
+
+        If r = 3 Then
+            zufallszahl = Int(Rnd() * 100) * 1.11
+
+        End If
+
+        If r = 2 Then
+            zufallszahl = Int(Rnd() * 100) * 1.1
+        End If
+
+        If zufallszahl = 0 Then
+
+            zufallszahl = Int(Rnd() * 100) + 1
+        End If
+
+
+        Randomize()
+        einheit1 = Int(Rnd() * 4) + 1
+        einheit2 = Int(Rnd() * 4) + 1
+
+        If einheit1 = 1 And einheit2 = 1 Then einheit2 = 3
+        If einheit1 = 2 And einheit2 = 2 Then einheit2 = 3
+        If einheit1 = 3 And einheit2 = 3 Then einheit2 = 1
+        If einheit1 = 4 And einheit2 = 4 Then einheit2 = 3
+
+        If einheit1 = 1 Then
+            TextBox2.Text() = "t"
+        End If
+
+        If einheit1 = 2 Then
+            TextBox2.Text() = "kg"
+        End If
+
+        If einheit1 = 3 Then
+            TextBox2.Text() = "g"
+        End If
+
+        If einheit1 = 4 Then
+            TextBox2.Text() = "mg"
+        End If
+
+
+        If einheit2 = 1 Then
+            TextBox4.Text() = "t"
+        End If
+
+        If einheit2 = 2 Then
+            TextBox4.Text() = "kg"
+        End If
+
+        If einheit2 = 3 Then
+            TextBox4.Text() = "g"
+        End If
+        If einheit2 = 4 Then
+            TextBox4.Text() = "mg"
+        End If
+
+        TextBox1.Text() = zufallszahl
+
+
+        '************************* Dezimalzahlen
+
+        If einheit1 - einheit2 = 1 Then
+            ergebnis = zufallszahl / 1000
+        End If
+
+        If einheit1 - einheit2 = 2 Then
+            ergebnis = zufallszahl / 1000000
+        End If
+        If einheit1 - einheit2 = 3 Then
+            ergebnis = zufallszahl / 1000000000
+        End If
+
+
+        If einheit2 - einheit1 = 1 Then
+
+            ergebnis = zufallszahl * 1000
+        End If
+
+        If einheit2 - einheit1 = 2 Then
+
+            ergebnis = zufallszahl * 1000000
+        End If
+        If einheit2 - einheit1 = 3 Then
+
+            ergebnis = zufallszahl * 1000000000
+        End If
+
+        TextBox10.Text = ergebnis
+
+        TextBox3.Focus()
+        AcceptButton = Button3
+
+    End Sub
+
+    Private Sub TextBox4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox4.KeyDown
+        'Bestätigen der Antwort mit der entertaste
+        If e.KeyCode = Keys.Enter Then
+            e.Handled = False
+            Button3.PerformClick()
+        End If
+    End Sub
+
+    Private Sub GroupBox1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupBox1.Enter
+        ' The level is taken from whichever option has focus when the group is entered. Until then
+        ' r stays 0.
+        If RadioButton1.Focused Then
+            r = 1
+        End If
+
+        If RadioButton2.Focused Then
+            r = 2
+        End If
+        If RadioButton3.Focused Then
+            r = 3
+        End If
+    End Sub
+End Class
