@@ -210,6 +210,7 @@ Public Class flaeche
         End If
 
         AcceptButton = Button2
+        TextBox3.Focus()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

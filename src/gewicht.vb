@@ -212,6 +212,7 @@ Public Class gewicht
 
         ' After a check, Enter moves on to the next task.
         AcceptButton = Button2
+        TextBox3.Focus()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

@@ -173,6 +173,7 @@ Public Class laenge
 
 
         AcceptButton = Button2
+        TextBox3.Focus()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

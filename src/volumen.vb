@@ -140,6 +140,7 @@ Public Class volumen
         End If
         ' After a check, Enter moves on to the next task.
         AcceptButton = Button2
+        TextBox3.Focus()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
