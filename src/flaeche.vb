@@ -135,8 +135,8 @@ Public Class flaeche
     ''' This also runs on a click in the target unit box.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, TextBox4.Click
-        ' Counters restart only on the first check after Start, while TextBox5 still shows
-        ' "Start".
+        ' Counters restart on the first check after Start, while TextBox5 still shows "Start",
+        ' and on the first check after "Fertig".
         If TextBox5.Text = "Start" Then
             richtig = 0
 
@@ -146,7 +146,7 @@ Public Class flaeche
 
         End If
         If TextBox5.Text = "Fertig" Then
-            richtig = 0 And (falsch = 0)
+            richtig = 0 : falsch = 0
         End If
 
 

@@ -129,8 +129,8 @@ Public Class gewicht
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, TextBox4.Click
 
-        ' Counters reset only on the first check after Start, because Start sets this text and
-        ' every check overwrites it.
+        ' Counters reset on the first check after Start or after "Fertig", because both texts stay
+        ' until a check overwrites them.
         If TextBox5.Text = "Start" Then
             d = 0
         End If
@@ -140,7 +140,7 @@ Public Class gewicht
         End If
 
         If TextBox5.Text = "Fertig" Then
-            d = 0 And c = 0
+            d = 0 : c = 0
         End If
 
         ' A correct answer must match the text of ergebnis exactly, including its decimal

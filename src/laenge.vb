@@ -103,7 +103,7 @@ Public Class laenge
 
 
         If TextBox5.Text = "Fertig" Then
-            g = 0 And (f = 0)
+            g = 0 : f = 0
 
         End If
 
