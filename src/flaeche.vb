@@ -326,9 +326,10 @@ Public Class flaeche
     End Sub
 
     ''' <summary>
-    ''' The level is taken from whichever radio button has focus when focus enters the group.
+    ''' The level is taken from whichever radio button has focus when focus enters the group or
+    ''' a level is clicked.
     ''' </summary>
-    Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox1.Enter
+    Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox1.Enter, RadioButton1.Click, RadioButton2.Click, RadioButton3.Click
         If RadioButton1.Focused Then
             stufe = 1
         End If

@@ -328,9 +328,9 @@ Public Class gewicht
         End If
     End Sub
 
-    Private Sub GroupBox1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupBox1.Enter
-        ' The level is taken from whichever option has focus when the group is entered. Until then
-        ' r stays 0.
+    Private Sub GroupBox1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupBox1.Enter, RadioButton1.Click, RadioButton2.Click, RadioButton3.Click
+        ' The level is taken from whichever option has focus when the group is entered or an
+        ' option is clicked. Until then r stays 0.
         If RadioButton1.Focused Then
             r = 1
         End If

@@ -257,7 +257,7 @@ Public Class laenge
         End If
     End Sub
 
-    Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox1.Enter
+    Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox1.Enter, RadioButton1.Click, RadioButton2.Click, RadioButton3.Click
         ' The level is taken from whichever radio button has focus. Until this runs, r is 0 and
         ' tasks use the 0 to 999 range.
         If RadioButton1.Focused Then r = 1

@@ -233,10 +233,11 @@ Public Class volumen
     End Sub
 
     ''' <summary>
-    ''' The level changes only when focus enters the group box, and is taken from whichever radio
-    ''' button has focus then. Until that happens r stays 0 and acts like level 1.
+    ''' The level changes when focus enters the group box or a radio button is clicked, and is
+    ''' taken from whichever radio button has focus then. Until that happens r stays 0 and acts
+    ''' like level 1.
     ''' </summary>
-    Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox1.Enter
+    Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox1.Enter, RadioButton1.Click, RadioButton2.Click, RadioButton3.Click
         If RadioButton1.Focused Then
             r = 1
         End If
