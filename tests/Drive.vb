@@ -19,6 +19,12 @@ Module Drive
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Clicks a level as the mouse does: the radio button takes focus, then the click.</summary>
+    Sub ChooseLevel(ByVal trainer As Form, ByVal level As Integer)
+        Box(trainer, "RadioButton" & level).Focus()
+        Click(trainer, "RadioButton" & level)
+    End Sub
+
     ''' <summary>Types the answer and clicks Kontrolle.</summary>
     Sub Check(ByVal trainer As Form, ByVal answer As String)
         Box(trainer, "TextBox3").Text = answer

@@ -106,9 +106,7 @@ Public Class TrainerTests
     Sub ALevelChosenByClickChangesTheNumbers(ByVal name As String)
         Using trainer As Form = Open(name)
             For Each level In {Tuple.Create(3, 1.11, 109.89), Tuple.Create(2, 1.1, 108.9), Tuple.Create(1, 1.0, If(name = "laenge", 999.0, 99.0))}
-                Dim radio As Control = Box(trainer, "RadioButton" & level.Item1)
-                radio.Focus()
-                Click(trainer, radio.Name)
+                ChooseLevel(trainer, level.Item1)
                 Dim decimals As Boolean = False
                 For i = 1 To 50
                     Click(trainer, "Button2")
@@ -132,9 +130,8 @@ Public Class TrainerTests
     Sub TheAnswerIsTheNumberTimesTheFactorBetweenTwoDifferentUnits(ByVal name As String, ByVal factor As Decimal, ByVal units As String)
         Dim unit As String() = units.Split(" "c)
         Using trainer As Form = Open(name)
-            For Each level In {"RadioButton1", "RadioButton2", "RadioButton3"}
-                Box(trainer, level).Focus()
-                Click(trainer, level)
+            For level = 1 To 3
+                ChooseLevel(trainer, level)
                 For i = 1 To 100
                     Click(trainer, "Button2")
                     Dim source As Integer = Array.IndexOf(unit, Box(trainer, "TextBox2").Text)
