@@ -1,5 +1,3 @@
-Imports System.Text.RegularExpressions
-
 ''' <summary>
 ''' Each job once for the four trainers, then the rules of the tasks the jobs rest on.
 ''' </summary>
