@@ -190,7 +190,7 @@ Public Class flaeche
 
 
         ' Ten correct answers end the round. The colour, end time and elapsed seconds follow only
-        ' while TextBox5 shows "Fertig".
+        ' while TextBox5 shows "Fertig", the seconds only after Start.
         If richtig = 10 Then
             TextBox5.Text = "Fertig"
         End If
@@ -204,7 +204,7 @@ Public Class flaeche
             schluss = TimeOfDay
         End If
 
-        If TextBox5.Text = "Fertig" Then
+        If TextBox5.Text = "Fertig" And TextBox8.Text <> "" Then
             differenz = DateDiff("s", TextBox8.Text, schluss)
             TextBox7.Text = differenz
         End If

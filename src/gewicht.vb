@@ -203,9 +203,9 @@ Public Class gewicht
 
         End If
 
-        If TextBox5.Text() = "Fertig" Then
-            ' The start time is read back from the hidden box, and the result is given in whole
-            ' seconds.
+        If TextBox5.Text() = "Fertig" And TextBox8.Text <> "" Then
+            ' The start time is read back from the hidden box, set only by Start, and the result is
+            ' given in whole seconds.
             differenz = DateDiff("s", TextBox8.Text, schluss)
             TextBox7.Text = differenz
         End If

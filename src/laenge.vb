@@ -165,8 +165,8 @@ Public Class laenge
             schluss = TimeOfDay
         End If
 
-        If TextBox5.Text = "Fertig" Then
-            ' The start time is read back from the hidden TextBox8 text.
+        If TextBox5.Text = "Fertig" And TextBox8.Text <> "" Then
+            ' The start time is read back from the hidden TextBox8 text, which only Start sets.
             differenz = DateDiff("s", TextBox8.Text, schluss)
             TextBox7.Text = differenz
         End If

@@ -128,13 +128,13 @@ Public Class volumen
         End If
 
         ' The tenth correct answer ends the run. The time is the seconds between the start time
-        ' kept in the hidden TextBox8 and now.
+        ' kept in the hidden TextBox8 and now; without Start there is none.
         If i = 10 Then TextBox5.Text = "Fertig"
         If TextBox5.Text = "Fertig" Then TextBox5.BackColor = Color.Gold
         If TextBox5.Text = "Fertig" Then
             schluss = TimeOfDay
         End If
-        If TextBox5.Text = "Fertig" Then
+        If TextBox5.Text = "Fertig" And TextBox8.Text <> "" Then
             differenz = DateDiff("s", CStr(TextBox8.Text), CDate(schluss))
             TextBox7.Text = CStr(differenz)
         End If

@@ -65,6 +65,10 @@ Public Class TrainerTests
     <Theory, MemberData(NameOf(Forms))>
     Sub TheTenthRightAnswerEndsTheRoundWithTheSeconds(ByVal name As String)
         Using trainer As Form = Open(name)
+            Click(trainer, "Button2")
+            AnswerRight(trainer, 10)
+            Assert.Equal("Fertig", Box(trainer, "TextBox5").Text)
+            Assert.Equal("", Box(trainer, "TextBox7").Text)
             Click(trainer, "Button1")
             AnswerRight(trainer, 9)
             Assert.Equal("", Box(trainer, "TextBox7").Text)
