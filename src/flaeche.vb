@@ -135,6 +135,9 @@ Public Class flaeche
     ''' This also runs on a click in the target unit box.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, TextBox4.Click
+        ' A task is checked once: a check hands Enter on to Button2 until Button1 or Button2 gives
+        ' a new task and makes Button3 the AcceptButton again.
+        If AcceptButton IsNot Button3 Then Exit Sub
         ' Counters restart on the first check after Start, while TextBox5 still shows "Start",
         ' and on the first check after "Fertig".
         If TextBox5.Text = "Start" Then

@@ -128,6 +128,9 @@ Public Class gewicht
     ''' Clicking the target unit box also runs a check.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, TextBox4.Click
+        ' A task is checked once: a check hands Enter on to Button2 until Button1 or Button2 gives
+        ' a new task and makes Button3 the AcceptButton again.
+        If AcceptButton IsNot Button3 Then Exit Sub
 
         ' Counters reset on the first check after Start or after "Fertig", because both texts stay
         ' until a check overwrites them.

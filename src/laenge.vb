@@ -90,6 +90,9 @@ Public Class laenge
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox4.Click, Button3.Click
+        ' A task is checked once: a check hands Enter on to Button2 until Button1 or Button2 gives
+        ' a new task and makes Button3 the AcceptButton again.
+        If AcceptButton IsNot Button3 Then Exit Sub
 
 
         If TextBox5.Text = "Start" Then

@@ -103,6 +103,9 @@ Public Class volumen
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, TextBox4.Click
+        ' A task is checked once: a check hands Enter on to Button2 until Button1 or Button2 gives
+        ' a new task and makes Button3 the AcceptButton again.
+        If AcceptButton IsNot Button3 Then Exit Sub
         ' "Start" and "Fertig" mark a new run, so both counters restart before this answer is
         ' counted.
         If TextBox5.Text = "Start" Then i = 0

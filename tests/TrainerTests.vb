@@ -55,7 +55,10 @@ Public Class TrainerTests
             Dim expected As String = Box(trainer, "TextBox10").Text
             Check(trainer, expected)
             Assert.Equal("Prima", Box(trainer, "TextBox5").Text)
+            Check(trainer, expected)
             Assert.Equal("1  richtige Aufgabe", Box(trainer, "TextBox6").Text)
+            Click(trainer, "Button2")
+            expected = Box(trainer, "TextBox10").Text
             Check(trainer, "")
             Assert.Equal("ÜBEN!!! " & expected, Box(trainer, "TextBox5").Text)
             Assert.Equal("1 falsche Antwort", Box(trainer, "TextBox9").Text)
@@ -83,6 +86,7 @@ Public Class TrainerTests
         Using trainer As Form = Open(name)
             Click(trainer, "Button1")
             Check(trainer, "")
+            Click(trainer, "Button2")
             AnswerRight(trainer, 10)
             Check(trainer, "")
             Assert.Equal("1 falsche Antwort", Box(trainer, "TextBox9").Text)
