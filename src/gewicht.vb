@@ -3,7 +3,7 @@
 ''' round of ten correct answers.
 ''' </summary>
 Public Class gewicht
-    Dim r As Integer
+    Dim stufe As Integer
     Dim zufallszahl As Double  'Zufallszahl
     Dim zahl As Single   'Zahleneingabe
     Dim einheit1 As Single    'Einheit 1 Zufallszahl
@@ -22,13 +22,13 @@ Public Class gewicht
         zufallszahl = Int(Rnd() * 100) 'Zufallszahl erzeugen
 
         ' Level 3 gives multiples of 1.11 and level 2 multiples of 1.1, so decimals appear. Level
-        ' 1 and an unset r (0) keep whole numbers from 0 to 99.
-        If r = 3 Then
+        ' 1 and an unset stufe (0) keep whole numbers from 0 to 99.
+        If stufe = 3 Then
             zufallszahl = Int(Rnd() * 100) * 1.11
 
         End If
 
-        If r = 2 Then
+        If stufe = 2 Then
             zufallszahl = Int(Rnd() * 100) * 1.1
         End If
 
@@ -229,12 +229,12 @@ Public Class gewicht
         Randomize()
         zufallszahl = Int(Rnd() * 100) 'Zufallszahl erzeugen
 
-        If r = 3 Then
+        If stufe = 3 Then
             zufallszahl = Int(Rnd() * 100) * 1.11
 
         End If
 
-        If r = 2 Then
+        If stufe = 2 Then
             zufallszahl = Int(Rnd() * 100) * 1.1
         End If
 
@@ -333,16 +333,16 @@ Public Class gewicht
 
     Private Sub GroupBox1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupBox1.Enter, RadioButton1.Click, RadioButton2.Click, RadioButton3.Click
         ' The level is taken from whichever option has focus when the group is entered or an
-        ' option is clicked. Until then r stays 0.
+        ' option is clicked. Until then stufe stays 0.
         If RadioButton1.Focused Then
-            r = 1
+            stufe = 1
         End If
 
         If RadioButton2.Focused Then
-            r = 2
+            stufe = 2
         End If
         If RadioButton3.Focused Then
-            r = 3
+            stufe = 3
         End If
     End Sub
 End Class

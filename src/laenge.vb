@@ -1,5 +1,5 @@
 Public Class laenge
-    Dim r As Integer
+    Dim stufe As Integer
     Dim zufallszahl As Double
     Dim zahl As Single
     Dim einheit1 As Single
@@ -21,8 +21,8 @@ Public Class laenge
         zufallszahl = Int(Rnd() * 1000)
         ' Level 3 gives multiples of 1.11 (37 gives 41.07) and level 2 multiples of 1.1 (37 gives
         ' 40.7). Otherwise the value is a whole number from 0 to 999.
-        If r = 3 Then zufallszahl = Int(Rnd() * 100) * 1.11
-        If r = 2 Then zufallszahl = Int(Rnd() * 100) * 1.1
+        If stufe = 3 Then zufallszahl = Int(Rnd() * 100) * 1.11
+        If stufe = 2 Then zufallszahl = Int(Rnd() * 100) * 1.1
 
         ' A zero value is replaced by a whole number from 1 to 100, even on levels 2 and 3.
         If zufallszahl = 0 Then
@@ -190,8 +190,8 @@ Public Class laenge
         Randomize()
         ' Task generation repeats Button2_Click, so changes must be made in both places.
         zufallszahl = Int(Rnd() * 1000)
-        If r = 3 Then zufallszahl = Int(Rnd() * 100) * 1.11
-        If r = 2 Then zufallszahl = Int(Rnd() * 100) * 1.1
+        If stufe = 3 Then zufallszahl = Int(Rnd() * 100) * 1.11
+        If stufe = 2 Then zufallszahl = Int(Rnd() * 100) * 1.1
 
         If zufallszahl = 0 Then
             zufallszahl = Int(Rnd() * 100) + 1
@@ -261,11 +261,11 @@ Public Class laenge
     End Sub
 
     Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox1.Enter, RadioButton1.Click, RadioButton2.Click, RadioButton3.Click
-        ' The level is taken from whichever radio button has focus. Until this runs, r is 0 and
+        ' The level is taken from whichever radio button has focus. Until this runs, stufe is 0 and
         ' tasks use the 0 to 999 range.
-        If RadioButton1.Focused Then r = 1
-        If RadioButton2.Focused Then r = 2
-        If RadioButton3.Focused Then r = 3
+        If RadioButton1.Focused Then stufe = 1
+        If RadioButton2.Focused Then stufe = 2
+        If RadioButton3.Focused Then stufe = 3
     End Sub
 
 End Class

@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class volumen
 
-    Dim r As Integer
+    Dim stufe As Integer
     Dim zufallszahl As Double
     Dim zahl As Single
     Dim einheit1 As Single
@@ -24,10 +24,10 @@ Public Class volumen
         zufallszahl = Int(Rnd() * 100)
         ' Levels 3 and 2 scale the draw by 1.11 and 1.1 to give decimal values, e.g. 47 becomes
         ' 52.17 or 51.7. Levels 0 and 1 keep whole numbers from 0 to 99.
-        If r = 3 Then
+        If stufe = 3 Then
             zufallszahl = Int(Rnd() * 100) * 1.11
         End If
-        If r = 2 Then
+        If stufe = 2 Then
             zufallszahl = Int(Rnd() * 100) * 1.1
         End If
         ' A zero draw is replaced by a whole number from 1 to 100 at every level.
@@ -155,10 +155,10 @@ Public Class volumen
         TextBox8.Text = CStr(start)
         Randomize()
         zufallszahl = Int(Rnd() * 100)
-        If r = 3 Then
+        If stufe = 3 Then
             zufallszahl = Int(Rnd() * 100) * 1.11
         End If
-        If r = 2 Then
+        If stufe = 2 Then
             zufallszahl = Int(Rnd() * 100) * 1.1
         End If
         If zufallszahl = 0 Then
@@ -237,18 +237,18 @@ Public Class volumen
 
     ''' <summary>
     ''' The level changes when focus enters the group box or a radio button is clicked, and is
-    ''' taken from whichever radio button has focus then. Until that happens r stays 0 and acts
+    ''' taken from whichever radio button has focus then. Until that happens stufe stays 0 and acts
     ''' like level 1.
     ''' </summary>
     Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox1.Enter, RadioButton1.Click, RadioButton2.Click, RadioButton3.Click
         If RadioButton1.Focused Then
-            r = 1
+            stufe = 1
         End If
         If RadioButton2.Focused Then
-            r = 2
+            stufe = 2
         End If
         If RadioButton3.Focused Then
-            r = 3
+            stufe = 3
         End If
     End Sub
 End Class
