@@ -122,7 +122,7 @@ Public Class gewicht
 
     End Sub
 
-    Dim c, d As Object
+    Dim falsch, richtig As Object
 
     ''' <summary>
     ''' Clicking the target unit box also runs a check.
@@ -135,15 +135,15 @@ Public Class gewicht
         ' Counters reset on the first check after Start or after "Fertig", because both texts stay
         ' until a check overwrites them.
         If TextBox5.Text = "Start" Then
-            d = 0
+            richtig = 0
         End If
 
         If TextBox5.Text = "Start" Then
-            c = 0
+            falsch = 0
         End If
 
         If TextBox5.Text = "Fertig" Then
-            d = 0 : c = 0
+            richtig = 0 : falsch = 0
         End If
 
         ' A correct answer must match the text of ergebnis exactly, including its decimal
@@ -157,7 +157,7 @@ Public Class gewicht
         End If
 
         If TextBox5.Text() = "Prima" Then
-            d = d + 1
+            richtig = richtig + 1
         End If
 
         If TextBox5.Text() = "Prima" Then
@@ -165,11 +165,11 @@ Public Class gewicht
         End If
 
         If TextBox5.Text() = "Prima" Then
-            TextBox6.Text() = d & "  richtige Aufgabe"
+            TextBox6.Text() = richtig & "  richtige Aufgabe"
         End If
 
-        If d > 1 Then
-            TextBox6.Text() = d & " richtige Antworten"
+        If richtig > 1 Then
+            TextBox6.Text() = richtig & " richtige Antworten"
         End If
 
         If TextBox5.Text() = "ÜBEN!!! " & ergebnis Then
@@ -177,22 +177,22 @@ Public Class gewicht
         End If
 
         If TextBox5.Text() = "ÜBEN!!! " & ergebnis Then
-            c = c + 1
+            falsch = falsch + 1
 
 
         End If
 
         If TextBox5.Text() = "ÜBEN!!! " & ergebnis Then
 
-            TextBox9.Text() = c & " falsche Antwort"
+            TextBox9.Text() = falsch & " falsche Antwort"
         End If
 
-        If c > 1 Then
-            TextBox9.Text() = c & " falsche Antworten"
+        If falsch > 1 Then
+            TextBox9.Text() = falsch & " falsche Antworten"
         End If
 
         ' Ten correct answers end the round and stop the clock.
-        If d = 10 Then
+        If richtig = 10 Then
             TextBox5.Text() = "Fertig"
         End If
 

@@ -11,8 +11,8 @@ Public Class laenge
     Dim differenz As Single
     Dim start As Date
     Dim schluss As Date
-    Dim f As Object
-    Dim g As Object
+    Dim falsch As Object
+    Dim richtig As Object
 
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -96,17 +96,17 @@ Public Class laenge
 
 
         If TextBox5.Text = "Start" Then
-            g = 0
+            richtig = 0
         End If
 
 
         If TextBox5.Text = "Start" Then
-            f = 0
+            falsch = 0
         End If
 
 
         If TextBox5.Text = "Fertig" Then
-            g = 0 : f = 0
+            richtig = 0 : falsch = 0
 
         End If
 
@@ -119,7 +119,7 @@ Public Class laenge
         End If
 
         If TextBox5.Text = "Prima" Then
-            g = g + 1
+            richtig = richtig + 1
         End If
 
         If TextBox5.Text = "Prima" Then
@@ -128,12 +128,12 @@ Public Class laenge
 
 
         If TextBox5.Text = "Prima" Then
-            TextBox6.Text = g & ("  richtige Aufgabe")
+            TextBox6.Text = richtig & ("  richtige Aufgabe")
         End If
 
 
-        If g > 1 Then
-            TextBox6.Text = g & (" richtige Antworten")
+        If richtig > 1 Then
+            TextBox6.Text = richtig & (" richtige Antworten")
         End If
         ' This compares against the same text set above, so ergebnis must not change in between.
         If TextBox5.Text = ("ÜBEN!!! " & ergebnis) Then
@@ -143,20 +143,20 @@ Public Class laenge
 
 
         If TextBox5.Text = ("ÜBEN!!! " & ergebnis) Then
-            f = f + 1
+            falsch = falsch + 1
 
 
         End If
         If TextBox5.Text = ("ÜBEN!!! " & ergebnis) Then
-            TextBox9.Text = (f & (" falsche Antwort"))
+            TextBox9.Text = (falsch & (" falsche Antwort"))
         End If
 
 
-        If f > 1 Then
-            TextBox9.Text = (f & (" falsche Antworten"))
+        If falsch > 1 Then
+            TextBox9.Text = (falsch & (" falsche Antworten"))
         End If
 
-        If g = 10 Then
+        If richtig = 10 Then
             TextBox5.Text = "Fertig"
 
         End If

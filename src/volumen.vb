@@ -108,31 +108,31 @@ Public Class volumen
         If AcceptButton IsNot Button3 Then Exit Sub
         ' "Start" and "Fertig" mark a new run, so both counters restart before this answer is
         ' counted.
-        If TextBox5.Text = "Start" Then i = 0
-        If TextBox5.Text = "Start" Then h = 0
-        If TextBox5.Text = "Fertig" Then i = 0 : h = 0 'So wird die Eingabehistorie geleert um eine neue Eingabe zu starten
+        If TextBox5.Text = "Start" Then richtig = 0
+        If TextBox5.Text = "Start" Then falsch = 0
+        If TextBox5.Text = "Fertig" Then richtig = 0 : falsch = 0 'So wird die Eingabehistorie geleert um eine neue Eingabe zu starten
         ' The answer counts only if its text exactly matches the stored result text, so the pupil
         ' must type the same digits and decimal separator that CStr produced.
         If TextBox3.Text = TextBox10.Text Then
             TextBox5.Text = "Prima"
         Else : TextBox5.Text = "ÜBEN!!! " & ergebnis
         End If
-        If TextBox5.Text = "Prima" Then i = i + 1
+        If TextBox5.Text = "Prima" Then richtig = richtig + 1
         If TextBox5.Text = "Prima" Then TextBox5.BackColor = Color.Aqua
-        If TextBox5.Text = "Prima" Then TextBox6.Text = i & "  richtige Aufgabe"
-        If i > 1 Then
-            TextBox6.Text = i & " richtige Antworten"
+        If TextBox5.Text = "Prima" Then TextBox6.Text = richtig & "  richtige Aufgabe"
+        If richtig > 1 Then
+            TextBox6.Text = richtig & " richtige Antworten"
         End If
         If TextBox5.Text = "ÜBEN!!! " & ergebnis Then TextBox5.BackColor = Color.Red
-        If TextBox5.Text = "ÜBEN!!! " & ergebnis Then h = h + 1
-        If TextBox5.Text = "ÜBEN!!! " & ergebnis Then TextBox9.Text = h & " falsche Antwort"
-        If h > 1 Then
-            TextBox9.Text = h & " falsche Antworten"
+        If TextBox5.Text = "ÜBEN!!! " & ergebnis Then falsch = falsch + 1
+        If TextBox5.Text = "ÜBEN!!! " & ergebnis Then TextBox9.Text = falsch & " falsche Antwort"
+        If falsch > 1 Then
+            TextBox9.Text = falsch & " falsche Antworten"
         End If
 
         ' The tenth correct answer ends the run. The time is the seconds between the start time
         ' kept in the hidden TextBox8 and now; without Start there is none.
-        If i = 10 Then TextBox5.Text = "Fertig"
+        If richtig = 10 Then TextBox5.Text = "Fertig"
         If TextBox5.Text = "Fertig" Then TextBox5.BackColor = Color.Gold
         If TextBox5.Text = "Fertig" Then
             schluss = TimeOfDay
@@ -227,7 +227,7 @@ Public Class volumen
         AcceptButton = Button3 'Button 3 kann durch ENTER geklickt werden
     End Sub
 
-    Dim h, i
+    Dim falsch, richtig
     Private Sub TextBox4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox4.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.Handled = False
