@@ -345,7 +345,7 @@ Public Class flaeche
 
     End Sub
 
-    Private Sub Addition_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub flaeche_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
 End Class
