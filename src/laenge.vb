@@ -7,7 +7,7 @@ Public Class laenge
     Dim p As Double
     Dim u As Double
     Dim dezi As Integer
-    Dim ergebnis As [Decimal]
+    Dim ergebnis As Decimal
     Dim differenz As Single
     Dim start As Date
     Dim schluss As Date

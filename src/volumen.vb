@@ -74,30 +74,30 @@ Public Class volumen
         If einheit2 = 4 Then
             TextBox4.Text = "mm³"
         End If
-        TextBox1.Text = CStr(zufallszahl)
+        TextBox1.Text = zufallszahl
         ' Units are coded 1 = m³ to 4 = mm³, and each step is a factor of 1000, so the code
         ' difference picks the factor. For example, 5 m³ (1) to cm³ (3) is a difference of 2,
         ' giving 5 * 1000000 = 5000000.
         If einheit1 - einheit2 = 1 Then
-            ergebnis = CDec(zufallszahl / 1000)
+            ergebnis = zufallszahl / 1000
         End If
         If einheit1 - einheit2 = 2 Then
-            ergebnis = CDec(zufallszahl / 1000000)
+            ergebnis = zufallszahl / 1000000
         End If
         If einheit1 - einheit2 = 3 Then
-            ergebnis = CDec(zufallszahl / 1000000000)
+            ergebnis = zufallszahl / 1000000000
         End If
         If einheit2 - einheit1 = 1 Then
-            ergebnis = CDec(zufallszahl * 1000)
+            ergebnis = zufallszahl * 1000
         End If
         If einheit2 - einheit1 = 2 Then
-            ergebnis = CDec(zufallszahl * 1000000)
+            ergebnis = zufallszahl * 1000000
         End If
         If einheit2 - einheit1 = 3 Then
-            ergebnis = CDec(zufallszahl * 1000000000)
+            ergebnis = zufallszahl * 1000000000
         End If
         ' This hidden box holds the expected answer that Button3_Click compares against.
-        TextBox10.Text = CStr(ergebnis)
+        TextBox10.Text = ergebnis
         TextBox3.Focus()
         AcceptButton = Button3 'Button 3 kann durch ENTER geklickt werden
     End Sub
@@ -112,7 +112,7 @@ Public Class volumen
         If TextBox5.Text = "Start" Then falsch = 0
         If TextBox5.Text = "Fertig" Then richtig = 0 : falsch = 0 'So wird die Eingabehistorie geleert um eine neue Eingabe zu starten
         ' The answer counts only if its text exactly matches the stored result text, so the pupil
-        ' must type the same digits and decimal separator that CStr produced.
+        ' must type the same digits and decimal separator that TextBox10 holds.
         If TextBox3.Text = TextBox10.Text Then
             TextBox5.Text = "Prima"
         Else : TextBox5.Text = "ÜBEN!!! " & ergebnis
@@ -138,8 +138,8 @@ Public Class volumen
             schluss = TimeOfDay
         End If
         If TextBox5.Text = "Fertig" And TextBox8.Text <> "" Then
-            differenz = DateDiff("s", CStr(TextBox8.Text), CDate(schluss))
-            TextBox7.Text = CStr(differenz)
+            differenz = DateDiff("s", TextBox8.Text, schluss)
+            TextBox7.Text = differenz
         End If
         ' After a check, Enter moves on to the next task.
         AcceptButton = Button2
@@ -152,7 +152,7 @@ Public Class volumen
         TextBox6.Text = ""
         TextBox9.Text = ""
         TextBox5.Text = "Start"
-        TextBox8.Text = CStr(start)
+        TextBox8.Text = start
         Randomize()
         zufallszahl = Int(Rnd() * 100)
         If stufe = 3 Then
@@ -203,26 +203,26 @@ Public Class volumen
         If einheit2 = 4 Then
             TextBox4.Text = "mm³"
         End If
-        TextBox1.Text = CStr(zufallszahl)
+        TextBox1.Text = zufallszahl
         If einheit1 - einheit2 = 1 Then
-            ergebnis = CDec(zufallszahl / 1000)
+            ergebnis = zufallszahl / 1000
         End If
         If einheit1 - einheit2 = 2 Then
-            ergebnis = CDec(zufallszahl / 1000000)
+            ergebnis = zufallszahl / 1000000
         End If
         If einheit1 - einheit2 = 3 Then
-            ergebnis = CDec(zufallszahl / 1000000000)
+            ergebnis = zufallszahl / 1000000000
         End If
         If einheit2 - einheit1 = 1 Then
-            ergebnis = CDec(zufallszahl * 1000)
+            ergebnis = zufallszahl * 1000
         End If
         If einheit2 - einheit1 = 2 Then
-            ergebnis = CDec(zufallszahl * 1000000)
+            ergebnis = zufallszahl * 1000000
         End If
         If einheit2 - einheit1 = 3 Then
-            ergebnis = CDec(zufallszahl * 1000000000)
+            ergebnis = zufallszahl * 1000000000
         End If
-        TextBox10.Text = CStr(ergebnis)
+        TextBox10.Text = ergebnis
         TextBox3.Focus()
         AcceptButton = Button3 'Button 3 kann durch ENTER geklickt werden
     End Sub
